@@ -1,0 +1,9 @@
+Namespace My
+Partial Friend Class MyApplication
+
+    <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+    Protected Overrides Sub OnCreateMainForm()
+        Me.MainForm = Global.WindowsApplication1.haupt
+    End Sub
+End Class
+End Namespace
