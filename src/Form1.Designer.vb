@@ -1,0 +1,67 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.TextBox1 = New System.Windows.Forms.TextBox()
+        Me.iv = New System.Windows.Forms.TextBox()
+        Me.txt = New System.Windows.Forms.TextBox()
+        Me.SuspendLayout()
+        '
+        'TextBox1
+        '
+        Me.TextBox1.Location = New System.Drawing.Point(12, 12)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.Size = New System.Drawing.Size(260, 20)
+        Me.TextBox1.TabIndex = 0
+        '
+        'iv
+        '
+        Me.iv.Location = New System.Drawing.Point(12, 38)
+        Me.iv.Name = "iv"
+        Me.iv.Size = New System.Drawing.Size(260, 20)
+        Me.iv.TabIndex = 1
+        Me.iv.Text = "key.txt"
+        '
+        'txt
+        '
+        Me.txt.Location = New System.Drawing.Point(12, 64)
+        Me.txt.Name = "txt"
+        Me.txt.Size = New System.Drawing.Size(260, 20)
+        Me.txt.TabIndex = 2
+        Me.txt.Text = "./"
+        '
+        'Form1
+        '
+        Me.ClientSize = New System.Drawing.Size(284, 96)
+        Me.Controls.Add(Me.txt)
+        Me.Controls.Add(Me.iv)
+        Me.Controls.Add(Me.TextBox1)
+        Me.Name = "Form1"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents TextBox1 As TextBox
+    Friend WithEvents iv As TextBox
+    Friend WithEvents txt As TextBox
+End Class

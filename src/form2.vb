@@ -1,0 +1,3 @@
+Public Class form2
+
+End Class
