@@ -57,6 +57,7 @@ Partial Class Form1
         Me.Controls.Add(Me.iv)
         Me.Controls.Add(Me.TextBox1)
         Me.Name = "Form1"
+        Me.Text = "Form1"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
