@@ -2,6 +2,15 @@ Namespace My
 Partial Friend Class MyApplication
 
     <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
+    Public Sub New()
+        MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
+        Me.IsSingleInstance = False
+        Me.EnableVisualStyles = True
+        Me.SaveMySettingsOnExit = True
+        Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterAllFormsClose
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
     Protected Overrides Sub OnCreateMainForm()
         Me.MainForm = Global.WindowsApplication1.haupt
     End Sub
