@@ -216,7 +216,7 @@ Partial Class haupt
         '
         'button_open
         '
-        Me.button_open.Location = New System.Drawing.Point(517, 139)
+        Me.button_open.Location = New System.Drawing.Point(517, 252)
         Me.button_open.Name = "button_open"
         Me.button_open.Size = New System.Drawing.Size(79, 41)
         Me.button_open.TabIndex = 1
@@ -225,7 +225,7 @@ Partial Class haupt
         '
         'button_add
         '
-        Me.button_add.Location = New System.Drawing.Point(517, 137)
+        Me.button_add.Location = New System.Drawing.Point(517, 299)
         Me.button_add.Name = "button_add"
         Me.button_add.Size = New System.Drawing.Size(79, 41)
         Me.button_add.TabIndex = 2
