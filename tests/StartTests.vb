@@ -7,8 +7,9 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub InfoLabelOpensForm2()
+    Public Sub InfoTabShowsTheLogoAndItsLabelOpensForm2()
         Main.TabControl1.SelectedTab = Main.TabPage1
+        Assert.Equal(Main.PictureBox1.Size, Main.PictureBox1.Image.Size)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.Label2, {EventArgs.Empty})
         Dim opened = Application.OpenForms.OfType(Of WindowsApplication1.form2)().Single()
         Assert.True(opened.Visible)
