@@ -23,37 +23,44 @@ Public Class haupt
         getkey()
         Encrypt(256, TextBox1.Text, keyPassword)
         TextBox1.Text = EncryptedString
-        System.IO.File.WriteAllText(Form1.iv.Text, TextBox1.Text)
+        System.IO.File.WriteAllText(Form1.iv.Text & ".crpt", TextBox1.Text)
         Form1.Show()
         Me.Close()
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         getkey()
-        Encrypt(256, TextBox1.Text, keyPassword)
+        Encrypt(256, RichTextBox1.Text, keyPassword)
         RichTextBox1.Text = EncryptedString
         System.IO.Directory.CreateDirectory(Form1.txt.Text & "temp")
-        System.IO.File.WriteAllText("temp.crpt", RichTextBox1.Text)
+        System.IO.File.WriteAllText(Form1.txt.Text & "temp.crpt", RichTextBox1.Text)
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
-        getkey()
-        Decrypt(256, RichTextBox1.Text, keyPassword)
-        RichTextBox1.Text = DecryptedString
+        Try
+            getkey()
+            Decrypt(256, RichTextBox1.Text, keyPassword)
+            RichTextBox1.Text = DecryptedString
+        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is CryptographicException
+            MsgBox(ex.Message)
+        End Try
 
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        OpenFileDialog1.Title = "Save a kasten file"
+        OpenFileDialog1.Title = "Open a kasten file"
         OpenFileDialog1.DefaultExt = "kasten"
         OpenFileDialog1.Filter = "Kasten files (*.kasten)|*.kasten|All files (*.*)|*.*"
 
         If OpenFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
-            getkey()
-            Decrypt(256, RichTextBox1.Text, keyPassword)
-            RichTextBox1.Text = DecryptedString
-            System.IO.File.WriteAllText(OpenFileDialog1.FileName, DecryptedString)
+            Try
+                getkey()
+                Decrypt(256, System.IO.File.ReadAllText(OpenFileDialog1.FileName), keyPassword)
+                RichTextBox1.Text = DecryptedString
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is CryptographicException
+                MsgBox(ex.Message)
+            End Try
         End If
     End Sub
 
@@ -85,7 +92,7 @@ Public Class haupt
             Try
                 csEncrypt = New Security.Cryptography.CryptoStream(msEncrypted, trCrypto, Security.Cryptography.CryptoStreamMode.Write)
 
-                swEncrypt = New IO.StreamWriter(csEncrypt, Encoding.ASCII)
+                swEncrypt = New IO.StreamWriter(csEncrypt, New UTF8Encoding)
                 Try
                     swEncrypt.Write(DecryptedString)
 
@@ -130,7 +137,7 @@ Public Class haupt
             Try
                 csDecrypt = New Security.Cryptography.CryptoStream(msDecypted, trCrypto, Security.Cryptography.CryptoStreamMode.Read)
 
-                srDecrypt = New IO.StreamReader(csDecrypt, Encoding.ASCII)
+                srDecrypt = New IO.StreamReader(csDecrypt, New UTF8Encoding)
                 Try
                     Me.decryptedText = srDecrypt.ReadToEnd
 
@@ -182,6 +189,7 @@ Public Class haupt
     Private Sub button_add_Click(sender As Object, e As EventArgs) Handles Button_Add.Click
         Dim NeuerOrdner As String
 
+        explorer_listbox.Items.Clear()
         explorer_listbox.Sorted = False
 
         For Each NeuerOrdner In System.IO.Directory.GetDirectories(Form1.txt.Text)
@@ -220,12 +228,12 @@ Public Class haupt
     End Sub
 
     Private Sub erase_temp_Click(sender As Object, e As EventArgs) Handles Erase_Temp.Click
-        If System.IO.Directory.Exists("temp") = True Then
-            If System.IO.File.Exists("temp.crpt") = True Then
-                System.IO.File.Delete("temp.crpt")
+        If System.IO.Directory.Exists(Form1.txt.Text & "temp") = True Then
+            If System.IO.File.Exists(Form1.txt.Text & "temp.crpt") = True Then
+                System.IO.File.Delete(Form1.txt.Text & "temp.crpt")
 
             End If
-            System.IO.Directory.Delete("temp")
+            System.IO.Directory.Delete(Form1.txt.Text & "temp")
 
             Statuslabel.Text = "temp deleted"
         Else

@@ -13,7 +13,7 @@ Public Class ExplorerTests
     Public Sub ReloadListsAFolderMadeAfterTheStart()
         Directory.CreateDirectory("c")
         Click(Main.button_add)
-        Assert.Contains("./c", Main.explorer_listbox.Items.Cast(Of String)())
+        Assert.Equal({"./a", "./b", "./c"}, Main.explorer_listbox.Items.Cast(Of String)())
     End Sub
 
     <Fact>

@@ -24,8 +24,8 @@ Public MustInherit Class HauptTest
     End Sub
 
     ' Answers the modal dialog that the next click opens: the timer ticks inside the dialog's own loop.
-    Protected Sub Answer(buttonText As String, Optional fileName As String = Nothing)
-        Dim timer As New Timer With {.Interval = 300}
+    Protected Sub Answer(buttonText As String, Optional fileName As String = Nothing, Optional interval As Integer = 300)
+        Dim timer As New Timer With {.Interval = interval}
         AddHandler timer.Tick, Sub()
                                    timer.Stop()
                                    Dim dialog = Application.OpenForms.Cast(Of Form)().Last()
