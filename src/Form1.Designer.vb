@@ -23,8 +23,8 @@ Partial Class Form1
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
-        Me.iv = New System.Windows.Forms.TextBox()
-        Me.txt = New System.Windows.Forms.TextBox()
+        Me.key_file = New System.Windows.Forms.TextBox()
+        Me.start_dir = New System.Windows.Forms.TextBox()
         Me.SuspendLayout()
         '
         'TextBox1
@@ -34,27 +34,27 @@ Partial Class Form1
         Me.TextBox1.Size = New System.Drawing.Size(260, 20)
         Me.TextBox1.TabIndex = 0
         '
-        'iv
+        'key_file
         '
-        Me.iv.Location = New System.Drawing.Point(12, 38)
-        Me.iv.Name = "iv"
-        Me.iv.Size = New System.Drawing.Size(260, 20)
-        Me.iv.TabIndex = 1
-        Me.iv.Text = "key.txt"
+        Me.key_file.Location = New System.Drawing.Point(12, 38)
+        Me.key_file.Name = "key_file"
+        Me.key_file.Size = New System.Drawing.Size(260, 20)
+        Me.key_file.TabIndex = 1
+        Me.key_file.Text = "key.txt"
         '
-        'txt
+        'start_dir
         '
-        Me.txt.Location = New System.Drawing.Point(12, 64)
-        Me.txt.Name = "txt"
-        Me.txt.Size = New System.Drawing.Size(260, 20)
-        Me.txt.TabIndex = 2
-        Me.txt.Text = "./"
+        Me.start_dir.Location = New System.Drawing.Point(12, 64)
+        Me.start_dir.Name = "start_dir"
+        Me.start_dir.Size = New System.Drawing.Size(260, 20)
+        Me.start_dir.TabIndex = 2
+        Me.start_dir.Text = "./"
         '
         'Form1
         '
         Me.ClientSize = New System.Drawing.Size(284, 96)
-        Me.Controls.Add(Me.txt)
-        Me.Controls.Add(Me.iv)
+        Me.Controls.Add(Me.start_dir)
+        Me.Controls.Add(Me.key_file)
         Me.Controls.Add(Me.TextBox1)
         Me.Name = "Form1"
         Me.Text = "Form1"
@@ -63,6 +63,6 @@ Partial Class Form1
 
     End Sub
     Friend WithEvents TextBox1 As TextBox
-    Friend WithEvents iv As TextBox
-    Friend WithEvents txt As TextBox
+    Friend WithEvents key_file As TextBox
+    Friend WithEvents start_dir As TextBox
 End Class

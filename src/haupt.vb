@@ -14,7 +14,7 @@ Public Class haupt
 
     Private Sub haupt_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        TextBox1.Text = Form1.Textbox1.Text
+        TextBox1.Text = Form1.TextBox1.Text
 
     End Sub
 
@@ -23,7 +23,7 @@ Public Class haupt
         getkey()
         Encrypt(256, TextBox1.Text, keyPassword)
         TextBox1.Text = EncryptedString
-        System.IO.File.WriteAllText(Form1.iv.Text & ".crpt", TextBox1.Text)
+        System.IO.File.WriteAllText(Form1.key_file.Text & ".crpt", TextBox1.Text)
         Form1.Show()
         Me.Close()
     End Sub
@@ -32,8 +32,8 @@ Public Class haupt
         getkey()
         Encrypt(256, RichTextBox1.Text, keyPassword)
         RichTextBox1.Text = EncryptedString
-        System.IO.Directory.CreateDirectory(Form1.txt.Text & "temp")
-        System.IO.File.WriteAllText(Form1.txt.Text & "temp.crpt", RichTextBox1.Text)
+        System.IO.Directory.CreateDirectory(Form1.start_dir.Text & "temp")
+        System.IO.File.WriteAllText(Form1.start_dir.Text & "temp.crpt", RichTextBox1.Text)
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
@@ -65,7 +65,7 @@ Public Class haupt
     End Sub
 
     Public Sub getkey()
-        System.IO.File.WriteAllText("keylocaion.txt", Form1.iv.Text)
+        System.IO.File.WriteAllText("keylocaion.txt", Form1.key_file.Text)
         keyLocation = System.IO.File.ReadLines("keylocaion.txt").First()
         keyPassword = System.IO.File.ReadAllText(keyLocation)
     End Sub
@@ -176,7 +176,7 @@ Public Class haupt
         Dim NeuerOrdner As String
         explorer_listbox.Sorted = False
 
-        For Each NeuerOrdner In System.IO.Directory.GetDirectories(Form1.txt.Text)
+        For Each NeuerOrdner In System.IO.Directory.GetDirectories(Form1.start_dir.Text)
             System.IO.File.WriteAllText("text.txt", NeuerOrdner)
             Dim s As String = System.IO.File.ReadLines("text.txt").First()
 
@@ -192,7 +192,7 @@ Public Class haupt
         explorer_listbox.Items.Clear()
         explorer_listbox.Sorted = False
 
-        For Each NeuerOrdner In System.IO.Directory.GetDirectories(Form1.txt.Text)
+        For Each NeuerOrdner In System.IO.Directory.GetDirectories(Form1.start_dir.Text)
             System.IO.File.WriteAllText("text.txt", NeuerOrdner)
             Dim s As String = System.IO.File.ReadLines("text.txt").First()
 
@@ -228,12 +228,12 @@ Public Class haupt
     End Sub
 
     Private Sub erase_temp_Click(sender As Object, e As EventArgs) Handles Erase_Temp.Click
-        If System.IO.Directory.Exists(Form1.txt.Text & "temp") = True Then
-            If System.IO.File.Exists(Form1.txt.Text & "temp.crpt") = True Then
-                System.IO.File.Delete(Form1.txt.Text & "temp.crpt")
+        If System.IO.Directory.Exists(Form1.start_dir.Text & "temp") = True Then
+            If System.IO.File.Exists(Form1.start_dir.Text & "temp.crpt") = True Then
+                System.IO.File.Delete(Form1.start_dir.Text & "temp.crpt")
 
             End If
-            System.IO.Directory.Delete(Form1.txt.Text & "temp")
+            System.IO.Directory.Delete(Form1.start_dir.Text & "temp")
 
             Statuslabel.Text = "temp deleted"
         Else

@@ -8,7 +8,7 @@ Public Class CryptTests
 
     <Fact>
     Public Sub SaveEncryptWritesTheCiphertextToTempCrptInTheStartFolderWhereEraseTempFindsIt()
-        WindowsApplication1.My.Forms.Form1.txt.Text = "a/"
+        WindowsApplication1.My.Forms.Form1.start_dir.Text = "a/"
         SaveEncrypt("hello")
         Dim cipher = Main.RichTextBox1.Text
         Assert.NotEqual("hello", cipher)

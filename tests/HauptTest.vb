@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Starts haupt as the program does, from its default instance, in a folder of the test's own
-' that holds the subfolders a and b and the key file key.txt (Form1's iv) with the password "pw".
+' that holds the subfolders a and b and the key file key.txt (Form1's key_file) with the password "pw".
 Public MustInherit Class HauptTest
     Implements IDisposable
 
