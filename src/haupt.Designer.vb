@@ -41,7 +41,7 @@ Partial Class haupt
         Me.TabPage3 = New System.Windows.Forms.TabPage()
         Me.explorer_listbox = New System.Windows.Forms.ListBox()
         Me.button_open = New System.Windows.Forms.Button()
-        Me.button_add = New System.Windows.Forms.Button()
+        Me.button_reload = New System.Windows.Forms.Button()
         Me.erase_temp = New System.Windows.Forms.Button()
         Me.folder_del = New System.Windows.Forms.Button()
         Me.folder_add = New System.Windows.Forms.Button()
@@ -196,7 +196,7 @@ Partial Class haupt
         Me.TabPage3.Controls.Add(Me.folder_add)
         Me.TabPage3.Controls.Add(Me.folder_del)
         Me.TabPage3.Controls.Add(Me.erase_temp)
-        Me.TabPage3.Controls.Add(Me.button_add)
+        Me.TabPage3.Controls.Add(Me.button_reload)
         Me.TabPage3.Controls.Add(Me.button_open)
         Me.TabPage3.Controls.Add(Me.explorer_listbox)
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
@@ -223,14 +223,14 @@ Partial Class haupt
         Me.button_open.Text = "Open"
         Me.button_open.UseVisualStyleBackColor = True
         '
-        'button_add
+        'button_reload
         '
-        Me.button_add.Location = New System.Drawing.Point(517, 299)
-        Me.button_add.Name = "button_add"
-        Me.button_add.Size = New System.Drawing.Size(79, 41)
-        Me.button_add.TabIndex = 2
-        Me.button_add.Text = "Reload"
-        Me.button_add.UseVisualStyleBackColor = True
+        Me.button_reload.Location = New System.Drawing.Point(517, 299)
+        Me.button_reload.Name = "button_reload"
+        Me.button_reload.Size = New System.Drawing.Size(79, 41)
+        Me.button_reload.TabIndex = 2
+        Me.button_reload.Text = "Reload"
+        Me.button_reload.UseVisualStyleBackColor = True
         '
         'erase_temp
         '
@@ -326,7 +326,7 @@ Partial Class haupt
     Friend WithEvents TabPage3 As TabPage
     Friend WithEvents explorer_listbox As ListBox
     Friend WithEvents button_open As Button
-    Friend WithEvents button_add As Button
+    Friend WithEvents button_reload As Button
     Friend WithEvents erase_temp As Button
     Friend WithEvents folder_del As Button
     Friend WithEvents folder_add As Button

@@ -186,7 +186,7 @@ Public Class haupt
         explorer_listbox.Sorted = True
     End Sub
 
-    Private Sub button_add_Click(sender As Object, e As EventArgs) Handles Button_Add.Click
+    Private Sub button_reload_Click(sender As Object, e As EventArgs) Handles button_reload.Click
         Dim NeuerOrdner As String
 
         explorer_listbox.Items.Clear()
@@ -202,14 +202,14 @@ Public Class haupt
         explorer_listbox.Sorted = True
     End Sub
 
-    Private Sub button_del_Click(sender As Object, e As EventArgs) Handles Button_Del.Click
+    Private Sub button_del_Click(sender As Object, e As EventArgs) Handles button_del.Click
 
         While explorer_listbox.SelectedItems.Count > 0
             explorer_listbox.Items.Remove(explorer_listbox.SelectedItems(0))
         End While
     End Sub
 
-    Private Sub folder_add_Click(sender As Object, e As EventArgs) Handles Folder_Add.Click
+    Private Sub folder_add_Click(sender As Object, e As EventArgs) Handles folder_add.Click
 
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             System.IO.File.WriteAllText("text.txt", FolderBrowserDialog1.SelectedPath)
@@ -221,13 +221,13 @@ Public Class haupt
 
     End Sub
 
-    Private Sub folder_del_Click(sender As Object, e As EventArgs) Handles Folder_Del.Click
+    Private Sub folder_del_Click(sender As Object, e As EventArgs) Handles folder_del.Click
         While explorer_listbox.SelectedItems.Count > 0
             explorer_listbox.Items.Remove(explorer_listbox.SelectedItems(0))
         End While
     End Sub
 
-    Private Sub erase_temp_Click(sender As Object, e As EventArgs) Handles Erase_Temp.Click
+    Private Sub erase_temp_Click(sender As Object, e As EventArgs) Handles erase_temp.Click
         If System.IO.Directory.Exists(Form1.start_dir.Text & "temp") = True Then
             If System.IO.File.Exists(Form1.start_dir.Text & "temp.crpt") = True Then
                 System.IO.File.Delete(Form1.start_dir.Text & "temp.crpt")
@@ -242,7 +242,7 @@ Public Class haupt
 
     End Sub
 
-    Private Sub button_open_Click(sender As Object, e As EventArgs) Handles Button_Open.Click
+    Private Sub button_open_Click(sender As Object, e As EventArgs) Handles button_open.Click
         Dim prozesspfad As String
         System.IO.File.WriteAllText("temp.location", explorer_listbox.SelectedItem)
         prozesspfad = System.IO.File.ReadAllText("temp.location")

@@ -3,7 +3,7 @@ Public Class ExplorerTests
 
     <Fact>
     Public Sub NoRightHandButtonLiesUnderAnother()
-        For Each button In {Main.button_del, Main.erase_temp, Main.button_open, Main.button_add}
+        For Each button In {Main.button_del, Main.erase_temp, Main.button_open, Main.button_reload}
             Dim centre As New Drawing.Point(button.Left + button.Width \ 2, button.Top + button.Height \ 2)
             Assert.Same(button, Main.TabPage3.GetChildAtPoint(centre))
         Next
@@ -12,7 +12,7 @@ Public Class ExplorerTests
     <Fact>
     Public Sub ReloadListsAFolderMadeAfterTheStart()
         Directory.CreateDirectory("c")
-        Click(Main.button_add)
+        Click(Main.button_reload)
         Assert.Equal({"./a", "./b", "./c"}, Main.explorer_listbox.Items.Cast(Of String)())
     End Sub
 
