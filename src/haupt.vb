@@ -116,14 +116,14 @@ Public Class haupt
 
     Public Sub Decrypt(AESKeySize As Integer, EncryptedString As String, Password As String)
 
-        Dim msDecypted As IO.MemoryStream
+        Dim msDecrypted As IO.MemoryStream
         Dim psPassword As Security.Cryptography.PasswordDeriveBytes
         Dim riAES As Security.Cryptography.RijndaelManaged
         Dim trCrypto As Security.Cryptography.ICryptoTransform
         Dim csDecrypt As Security.Cryptography.CryptoStream
         Dim srDecrypt As IO.StreamReader
 
-        msDecypted = New IO.MemoryStream(System.Convert.FromBase64String(EncryptedString))
+        msDecrypted = New IO.MemoryStream(System.Convert.FromBase64String(EncryptedString))
 
         psPassword = New Security.Cryptography.PasswordDeriveBytes(Encoding.ASCII.GetBytes(Password), Nothing)
         riAES = New Security.Cryptography.RijndaelManaged
@@ -135,7 +135,7 @@ Public Class haupt
             trCrypto = riAES.CreateDecryptor()
 
             Try
-                csDecrypt = New Security.Cryptography.CryptoStream(msDecypted, trCrypto, Security.Cryptography.CryptoStreamMode.Read)
+                csDecrypt = New Security.Cryptography.CryptoStream(msDecrypted, trCrypto, Security.Cryptography.CryptoStreamMode.Read)
 
                 srDecrypt = New IO.StreamReader(csDecrypt, New UTF8Encoding)
                 Try
@@ -150,7 +150,7 @@ Public Class haupt
             End Try
 
         Finally
-            msDecypted.Close()
+            msDecrypted.Close()
         End Try
 
     End Sub
