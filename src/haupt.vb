@@ -178,7 +178,6 @@ Public Class haupt
 
         For Each NeuerOrdner In System.IO.Directory.GetDirectories(Form1.start_dir.Text)
             System.IO.File.WriteAllText("text.txt", NeuerOrdner)
-            Dim s As String = System.IO.File.ReadLines("text.txt").First()
 
             explorer_listbox.Items.Add(NeuerOrdner)
 
@@ -194,7 +193,6 @@ Public Class haupt
 
         For Each NeuerOrdner In System.IO.Directory.GetDirectories(Form1.start_dir.Text)
             System.IO.File.WriteAllText("text.txt", NeuerOrdner)
-            Dim s As String = System.IO.File.ReadLines("text.txt").First()
 
             explorer_listbox.Items.Add(NeuerOrdner)
 
